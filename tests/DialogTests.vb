@@ -107,7 +107,6 @@ Public Class DialogTests
         Using server As HttpListener = SlowServer(port)
             OnUiThread(Sub()
                            Dim progress As New frmProgress With {.FN = "http://localhost:" & port & "/slow.zip"}
-                           Dim boxes As Integer = 0
                            WhenTrue(Function() progress.lblStatus.Text = "Downloading" AndAlso progress.ProgressBar1.Value > 10 * 1024,
                                     Sub()
                                         shown.AddRange({progress.lblBytesDown.Text, progress.lblSpeed.Text, progress.lblTimeLeft.Text})

@@ -50,7 +50,7 @@ Friend Class StandIn
 End Class
 
 Friend Module Helpers
-    ' Where the program looks for the main program, Updates and BGC: the folder of the entry assembly.
+    ' Where the program looks for the main program, Updates and BGC: SeltaLor.exe's folder, here the tests' output folder.
     Public ReadOnly Property ProgramFolder As String
         Get
             Return Global.SeltaLor.My.Application.Info.DirectoryPath

@@ -18,7 +18,9 @@ Public Class StartTests
         Dim start As New ProcessStartInfo("mono", "SeltaLor.exe " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {.WorkingDirectory = folder, .UseShellExecute = False}
         start.EnvironmentVariables("MONO_IOMAP") = "all"
         Using seltaLor As Process = Process.Start(start)
-            Assert.True(seltaLor.WaitForExit(60000), "SeltaLor did not exit")
+            Dim exited As Boolean = seltaLor.WaitForExit(60000)
+            If Not exited Then seltaLor.Kill()
+            Assert.True(exited, "SeltaLor did not exit")
         End Using
         Return folder
     End Function

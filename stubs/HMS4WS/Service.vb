@@ -66,7 +66,8 @@ Public Module Service
     Private Sub Answer(ByVal context As HttpListenerContext, ByVal folder As String)
         Dim operation As XElement = XDocument.Load(context.Request.InputStream).<soap:Envelope>.<soap:Body>.Elements().First()
         Dim name As String = operation.Name.LocalName
-        Dim productFolder As String = Path.Combine(folder, Argument(operation, "ProductCode"))
+        Dim productCode As String = Argument(operation, "ProductCode")
+        Dim productFolder As String = Path.Combine(folder, productCode)
         Dim result As String
         Select Case name
             Case "ReturnLatestVersionNo"
@@ -74,7 +75,7 @@ Public Module Service
             Case "ReturnLatestVersionLink"
                 Dim file As String = Argument(operation, "UpdateFileName")
                 If IO.File.Exists(Path.Combine(productFolder, file)) Then
-                    result = New Uri(context.Request.Url, "/" & Uri.EscapeDataString(Argument(operation, "ProductCode")) & "/" & Uri.EscapeDataString(file)).AbsoluteUri
+                    result = New Uri(context.Request.Url, "/" & Uri.EscapeDataString(productCode) & "/" & Uri.EscapeDataString(file)).AbsoluteUri
                 Else
                     result = ""
                 End If

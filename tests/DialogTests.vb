@@ -44,10 +44,10 @@ Public Class DialogTests
         Assert.False(File.Exists(UpdateZip))
     End Sub
 
-    Private Shared Function Download(ByVal link As String) As frmProgress
+    Private Shared Function Download(ByVal link As String, Optional ByVal localFile As String = Nothing) As frmProgress
         Dim progress As frmProgress = Nothing
         OnUiThread(Sub()
-                       progress = New frmProgress With {.FN = link}
+                       progress = New frmProgress With {.FN = link, .LFN = localFile}
                        WhenTrue(Function() progress.btnFinish.Enabled, Sub() progress.btnFinish.PerformClick())
                        progress.ShowDialog()
                    End Sub)
@@ -63,6 +63,17 @@ Public Class DialogTests
             Assert.Equal(File.ReadAllBytes(service.UpdateFile("4.1.0.0")), File.ReadAllBytes(UpdateZip))
             Assert.True(modstartup.ContinueVar)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub DownloadToOwnFileCompletes()
+        Dim ownFile As String = Path.Combine(ProgramFolder, "Updates", "Own.zip")
+        Using service As New StandIn("4.1.0.0")
+            Dim progress As frmProgress = Download(service.Link("4.1.0.0"), ownFile)
+            Assert.Equal("Install", progress.btnFinish.Text)
+            Assert.Equal(File.ReadAllBytes(service.UpdateFile("4.1.0.0")), File.ReadAllBytes(ownFile))
+        End Using
+        File.Delete(ownFile)
     End Sub
 
     <Fact>

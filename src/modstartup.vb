@@ -3,31 +3,28 @@ Module modstartup
     Public ContinueVar As Boolean = False
 
     Public Function CheckForUpdates() As Boolean
-        Dim IsUpdatable As Integer = 0
+        Dim IsUpdatable As Boolean = False
 
         If My.Computer.Network.IsAvailable Then
             Try
                 Dim UpdateRequired As Boolean = False
                 Dim FVI As FileVersionInfo
                 FVI = FileVersionInfo.GetVersionInfo(My.Application.Info.DirectoryPath & "\HerdMASTER.exe")
-                Dim CurrentVersion As String = FVI.ProductVersion
-                Dim CV As New Version(FVI.ProductVersion)
-                Dim Update_Service As New au.edu.norritec.saltbush.HMS4WS
-                Dim x As String = Update_Service.ReturnLatestVersionNo("SHM4")
-                Dim LatestVersion As New Version(x)
+                Dim CurrentVersion As New Version(FVI.ProductVersion)
+                Dim UpdateService As New au.edu.norritec.saltbush.HMS4WS
+                Dim LatestVersionNo As String = UpdateService.ReturnLatestVersionNo("SHM4")
+                Dim LatestVersion As New Version(LatestVersionNo)
 
                 Try
-                    Dim newip As New Version(x)
-                    Dim curip As New Version(CurrentVersion)
-                    If newip > curip Then UpdateRequired = True Else UpdateRequired = False
+                    If LatestVersion > CurrentVersion Then UpdateRequired = True Else UpdateRequired = False
 
                 Catch ex As Exception
-                    IsUpdatable = 0
+                    IsUpdatable = False
                 End Try
 
                 If UpdateRequired Then
-                    Dim request As String = "HerdMasterUpdate_" & x & ".zip"
-                    UpdateLink = Update_Service.ReturnLatestVersionLink("SHM4", request)
+                    Dim request As String = "HerdMasterUpdate_" & LatestVersionNo & ".zip"
+                    UpdateLink = UpdateService.ReturnLatestVersionLink("SHM4", request)
                     IsUpdatable = True
 
                 Else

@@ -36,11 +36,9 @@ Namespace My
                 End If
             Next
             If CallingAssembly <> "" Then
-                Dim CallingPath As String = CallingAssembly
-                Dim CallingProcess As Process = Process.Start(CallingPath)
+                Process.Start(CallingAssembly)
             Else
-                Dim MainPath As String = My.Application.Info.DirectoryPath & "\HerdMASTER.exe"
-                Dim MainProcess As Process = Process.Start(MainPath)
+                Process.Start(My.Application.Info.DirectoryPath & "\HerdMASTER.exe")
             End If
             e.Cancel = True
         End Sub

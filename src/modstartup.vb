@@ -1,6 +1,6 @@
 Module modstartup
     Public UpdateLink As String = ""
-    Public ContinueVar As Boolean = False
+    Public ContinueInstall As Boolean = False
 
     Public Function CheckForUpdates() As Boolean
         Dim IsUpdatable As Boolean = False

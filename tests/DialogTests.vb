@@ -10,7 +10,7 @@ Public Class DialogTests
 
     Public Sub New()
         File.Delete(UpdateZip)
-        modstartup.ContinueVar = False
+        modstartup.ContinueInstall = False
     End Sub
 
     <Fact>
@@ -27,7 +27,7 @@ Public Class DialogTests
                                     Sub() OpenForm(Of frmProgress)().btnFinish.PerformClick())
                            update.ShowDialog()
                        End Sub)
-            Assert.True(modstartup.ContinueVar)
+            Assert.True(modstartup.ContinueInstall)
             Assert.Equal(File.ReadAllBytes(service.UpdateFile("4.1.0.0")), File.ReadAllBytes(UpdateZip))
             Assert.Empty(Directory.GetFiles(bgc))
         End Using
@@ -61,7 +61,7 @@ Public Class DialogTests
             Assert.Equal("Download Complete", progress.lblStatus.Text)
             Assert.Equal("Install", progress.btnFinish.Text)
             Assert.Equal(File.ReadAllBytes(service.UpdateFile("4.1.0.0")), File.ReadAllBytes(UpdateZip))
-            Assert.True(modstartup.ContinueVar)
+            Assert.True(modstartup.ContinueInstall)
         End Using
     End Sub
 
@@ -82,7 +82,7 @@ Public Class DialogTests
             Dim progress As frmProgress = Download(service.Link("4.1.0.0"))
             Assert.StartsWith("Errors occured while downloading: ", progress.lblStatus.Text)
             Assert.Equal("Finish", progress.btnFinish.Text)
-            Assert.False(modstartup.ContinueVar)
+            Assert.False(modstartup.ContinueInstall)
         End Using
     End Sub
 

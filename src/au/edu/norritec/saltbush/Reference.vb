@@ -70,7 +70,7 @@ Namespace au.edu.norritec.saltbush
             MyBase.New
             ' The address is read from application settings, so it can be changed in configuration
             ' without touching this code. The assignment goes through the shadowed Url setter
-            ' above.
+            ' below.
             Me.Url = My.MySettings.Default.SeltaLor_au_edu_norritec_saltbush_HMS4WS
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 ' For a local address default credentials are turned on. The flag is left False so
